@@ -13,13 +13,6 @@ Public Class Form3
     ''' </summary>
     Private ino As Integer = 1
     Private hLastwnd As Integer = 0
-    Private Declare Function OpenUsb Lib "JsPrinterDll" () As Integer
-    Private Declare Function WriteUsb Lib "JsPrinterDll" _
-        (ByVal hUsb As Integer, ByVal SendBuf() As Byte, _
-        ByVal SendBufSize As Integer, _
-        ByRef lpNumberOfBytesWriten As Integer) As Integer
-    Private Declare Function CloseUsb Lib "JsPrinterDll" _
-        (ByVal hUsb As Integer) As Integer
 
     Private Sub Form3_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' frmset is shown and restored once this form closes.

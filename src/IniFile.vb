@@ -98,8 +98,6 @@ Public Class IniFile
     Public APP_CURRENTUSER As String = "CURRENTUSER"
     Public KEY_CURRENTUSER As String = "USER"
 
-    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Long
-    Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
 
     ''' <summary>
     ''' Returns the stored value trimmed of spaces on both sides, or strDefaultValue when none is
