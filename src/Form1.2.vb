@@ -359,6 +359,9 @@ Partial Public Class Form1
     End Sub
     Private Function getwndkz() As Integer
         Dim lhqz As Integer = 0
+        Dim stitle As String = cIni.GetValue("BASESET", "PROGTXT", "")
+        If Trim(stitle) <> "" Then lhqz = FindWindow(vbNullString, stitle)
+        lSfhnd = lhqz
         Return lhqz
     End Function
     Private Sub bttxtFCS()

@@ -83,10 +83,6 @@ Module Module2
         getsbpos()
     End Sub
 
-    ''' <summary>Reloads the recognition regions (GPOS items 1 to 12).</summary>
-    Public Sub getsbpos()
-    End Sub
-
     ''' <summary>
     ''' A new bitmap of the screen rectangle (x1+xm, y1+ym)-(x2+xm, y2+ym), or Nothing. With
     ''' iSysSbms = 1 and a window, the rectangle is relative to that window (iSysSbms2 = 1: its
@@ -95,6 +91,7 @@ Module Module2
     Public Function GetSerPic(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer, ByVal hwnd As Integer, ByVal xm As Integer, ByVal ym As Integer) As Image
         Try
             If x2 <= x1 Or y2 <= y1 Then Return Nothing
+            Dim bmp As New Bitmap(x2 - x1, y2 - y1, PixelFormat.Format24bppRgb)
             If iSysSbms = 1 And hwnd <> 0 Then
                 Dim r As RECT
                 GetWindowRect(hwnd, r)
@@ -105,7 +102,6 @@ Module Module2
                 End If
                 xm += r.Left : ym += r.Top
             End If
-            Dim bmp As New Bitmap(x2 - x1, y2 - y1, PixelFormat.Format24bppRgb)
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.CopyFromScreen(x1 + xm, y1 + ym, 0, 0, bmp.Size)
             End Using
@@ -123,11 +119,82 @@ Module Module2
         End Try
     End Sub
 
+    ''' <summary>Recognition regions by Form2 item (1 to 12): left, top, right, bottom, threshold, 小于.</summary>
+    Public arrsbpos(12, 5) As Integer
+    Private ReadOnly sblock As New Object
+
+    ''' <summary>Reloads the recognition regions (GPOS items 1 to 12).</summary>
+    Public Sub getsbpos()
+        SyncLock sblock
+            For n As Integer = 1 To 12
+                arrsbpos(n, 0) = iniint("GPOS", "FX" & n)
+                arrsbpos(n, 1) = iniint("GPOS", "FY" & n)
+                arrsbpos(n, 2) = iniint("GPOS", "LX" & n)
+                arrsbpos(n, 3) = iniint("GPOS", "LY" & n)
+                arrsbpos(n, 4) = CInt(Val(cIni.GetValue("GPOS", "TS" & n, "180")))
+                arrsbpos(n, 5) = iniint("GPOS", "TSNOT" & n)
+            Next
+        End SyncLock
+    End Sub
+
+    ''' <summary>Clicks the left mouse button at a screen point.</summary>
+    Public Sub mouseclick(ByVal x As Integer, ByVal y As Integer)
+        SetCursorPos(x, y)
+        mouse_event(2, 0, 0, 0, 0)
+        mouse_event(4, 0, 0, 0, 0)
+    End Sub
+
     ''' <summary>
-    ''' Reads the recognition items and returns plate, entry time, exit time, duration and fee.
+    ''' Reads Form2 item n by recognition as type ilx, with the window offset Form2 computes: the
+    ''' entry window (PROGTXTIN, origin NUMXMIN/NUMYMIN) for item 1, else the toll window
+    ''' (PROGTXT, origin NUMXM/NUMYM). "" when the region is not set.
+    ''' </summary>
+    Public Function readsbitem(ByVal n As Integer, ByVal ilx As Integer) As String
+        SyncLock sblock
+            If arrsbpos(n, 2) <= arrsbpos(n, 0) Or arrsbpos(n, 3) <= arrsbpos(n, 1) Then Return ""
+            Dim stitle As String = cIni.GetValue("BASESET", If(n = 1, "PROGTXTIN", "PROGTXT"), "")
+            Dim ox As Integer = If(n = 1, inmainInx, inmainx), oy As Integer = If(n = 1, inmainIny, inmainy)
+            Dim liswnd As Integer = 0, xm As Integer = 0, ym As Integer = 0
+            If Trim(stitle) <> "" Then liswnd = FindWindow(vbNullString, stitle)
+            If liswnd > 0 Then
+                If iSysSbms = 1 Then
+                    xm = -ox : ym = -oy
+                Else
+                    Dim wndrt As RECT
+                    If GetWindowRect(liswnd, wndrt) > 0 Then xm = wndrt.Left - ox : ym = wndrt.Top - oy
+                End If
+            End If
+            Dim picx As Image = GetSerPic(arrsbpos(n, 0), arrsbpos(n, 1), arrsbpos(n, 2), arrsbpos(n, 3), liswnd, xm, ym)
+            If picx Is Nothing Then Return ""
+            Return Trim(CStr(sGetRecoChr(picx, ilx, Nothing, If(arrsbpos(n, 5) = 1, -arrsbpos(n, 4), arrsbpos(n, 4)))))
+        End SyncLock
+    End Function
+
+    ''' <summary>
+    ''' Reads the charge by recognition: plate, entry time, exit time, duration and fee. When the
+    ''' plate, entry time, duration or fee reads empty, its 自动出场 item stands in. A car taken as entering (OUTTOIN: no exit
+    ''' time; FEEZEROIN: no fee; not when INOUTSAME finds the entry plate equal to the exit plate)
+    ''' gives the entry plate and no fee. ib1 other than 2 first clicks at BEFOREX/BEFOREY when set.
     ''' </summary>
     Public Function getshibieresult(ByVal ib1 As Integer) As String()
-        Return New String() {"", "", "", "", ""}
+        Dim bx As Integer = iniint("BASESET", "BEFOREX"), by As Integer = iniint("BASESET", "BEFOREY")
+        If ib1 <> 2 And bx > 0 And by > 0 Then
+            mouseclick(bx, by)
+            Sleep(200)
+        End If
+        Dim rs() As String = {readsbitem(2, 1), readsbitem(3, 2), readsbitem(4, 3), readsbitem(5, 4), readsbitem(6, 5)}
+        Dim iauto() As Integer = {8, 9, 0, 12, 11}, ilxauto() As Integer = {7, 8, 0, 4, 5}
+        For i As Integer = 0 To 4
+            If Trim(rs(i)) = "" And iauto(i) > 0 Then rs(i) = readsbitem(iauto(i), ilxauto(i))
+        Next
+        Dim bentry As Boolean = (cIni.GetValue("BASESET", "OUTTOIN", "0") = "1" And Trim(rs(2)) = "") Or (cIni.GetValue("BASESET", "FEEZEROIN", "0") = "1" And rs(4) = "")
+        If bentry Then
+            Dim sin As String = readsbitem(1, 0)
+            If Not (cIni.GetValue("BASESET", "INOUTSAME", "0") = "1" And sin = rs(0)) Then
+                rs(0) = sin : rs(4) = ""
+            End If
+        End If
+        Return rs
     End Function
 
     ''' <summary>
