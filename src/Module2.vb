@@ -138,7 +138,7 @@ Module Module2
     End Sub
 
     ''' <summary>Clicks the left mouse button at a screen point.</summary>
-    Public Sub mouseclick(ByVal x As Integer, ByVal y As Integer)
+    Public Sub clickat(ByVal x As Integer, ByVal y As Integer)
         SetCursorPos(x, y)
         mouse_event(2, 0, 0, 0, 0)
         mouse_event(4, 0, 0, 0, 0)
@@ -164,9 +164,26 @@ Module Module2
                     If GetWindowRect(liswnd, wndrt) > 0 Then xm = wndrt.Left - ox : ym = wndrt.Top - oy
                 End If
             End If
-            Dim picx As Image = GetSerPic(arrsbpos(n, 0), arrsbpos(n, 1), arrsbpos(n, 2), arrsbpos(n, 3), liswnd, xm, ym)
+            Return sbread(arrsbpos(n, 0), arrsbpos(n, 1), arrsbpos(n, 2), arrsbpos(n, 3), liswnd, xm, ym, ilx, itemts(n))
+        End SyncLock
+    End Function
+
+    ''' <summary>Item n's threshold, negative when its 小于 box is set.</summary>
+    Private Function itemts(ByVal n As Integer) As Integer
+        Return If(arrsbpos(n, 5) = 1, -arrsbpos(n, 4), arrsbpos(n, 4))
+    End Function
+
+    ''' <summary>Reads item n at its plain screen coordinates, as frmset's 确定 captures it.</summary>
+    Public Function readsbscreen(ByVal n As Integer, ByVal ilx As Integer) As String
+        Return sbread(arrsbpos(n, 0), arrsbpos(n, 1), arrsbpos(n, 2), arrsbpos(n, 3), 0, 0, 0, ilx, itemts(n))
+    End Function
+
+    ''' <summary>Recognises the rectangle as GetSerPic grabs it; "" when nothing is there.</summary>
+    Public Function sbread(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer, ByVal hwnd As Integer, ByVal xm As Integer, ByVal ym As Integer, ByVal ilx As Integer, ByVal ith As Integer) As String
+        SyncLock sblock
+            Dim picx As Image = GetSerPic(x1, y1, x2, y2, hwnd, xm, ym)
             If picx Is Nothing Then Return ""
-            Return Trim(CStr(sGetRecoChr(picx, ilx, Nothing, If(arrsbpos(n, 5) = 1, -arrsbpos(n, 4), arrsbpos(n, 4)))))
+            Return Trim(CStr(sGetRecoChr(picx, ilx, Nothing, ith)))
         End SyncLock
     End Function
 
@@ -179,7 +196,7 @@ Module Module2
     Public Function getshibieresult(ByVal ib1 As Integer) As String()
         Dim bx As Integer = iniint("BASESET", "BEFOREX"), by As Integer = iniint("BASESET", "BEFOREY")
         If ib1 <> 2 And bx > 0 And by > 0 Then
-            mouseclick(bx, by)
+            clickat(bx, by)
             Sleep(200)
         End If
         Dim rs() As String = {readsbitem(2, 1), readsbitem(3, 2), readsbitem(4, 3), readsbitem(5, 4), readsbitem(6, 5)}

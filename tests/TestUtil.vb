@@ -55,3 +55,58 @@ Module TestUtil
         stm.Write(b, 0, b.Length)
     End Sub
 End Module
+
+''' <summary>A pay center on a loopback port that answers each message with answer(msg) and keeps what it got.</summary>
+Class FakeCenter
+    Public ReadOnly got As New List(Of String)
+    Public ReadOnly port As Integer
+    Private ReadOnly lsn As Net.Sockets.TcpListener = newcenter()
+    Public stm As Net.Sockets.NetworkStream
+
+    Sub New(ByVal answer As Func(Of String, String))
+        port = CType(lsn.LocalEndpoint, Net.IPEndPoint).Port
+        Dim th As New Threading.Thread(Sub()
+                                           Try
+                                               stm = lsn.AcceptTcpClient().GetStream()
+                                               Do
+                                                   Dim smsg As String = readmsg(stm)
+                                                   If smsg = "" Then Exit Do
+                                                   SyncLock got
+                                                       got.Add(smsg)
+                                                   End SyncLock
+                                                   Dim sret As String = answer(smsg)
+                                                   If sret <> "" Then sendmsg(stm, sret & vbCrLf)
+                                               Loop
+                                           Catch ex As Exception
+                                           End Try
+                                       End Sub)
+        th.IsBackground = True
+        th.Start()
+    End Sub
+
+    Function count(ByVal stag As String) As Integer
+        SyncLock got
+            Return got.Where(Function(m) m.StartsWith(stag)).Count
+        End SyncLock
+    End Function
+
+    ''' <summary>A Form1 shown and logged on to this center, with the given BASESET keys.</summary>
+    Function newform(ParamArray keys() As String) As Form1
+        newini({"SERVERIP=127.0.0.1", "SERVERPORT=" & port, "PKEY=K1", "DOORNO=2"}.Concat(keys).ToArray)
+        Dim f As New Form1
+        f.Show()
+        waitfor(Function() count("<logon_sucess>") > 0)
+        Return f
+    End Function
+
+    ''' <summary>Logon and tccpay answers: code 1111 pays as 微信支付, any other is declined.</summary>
+    Shared Function payanswer(ByVal m As String) As String
+        Dim f() As String = m.Split(","c)
+        If m.StartsWith("<logon_sucess>") Then Return "<logon_sucess>K1,ok</logon_sucess>"
+        If m.StartsWith("<tccpay>") Then
+            Dim sid As String = f(11).Split("<"c)(0)
+            Return If(f(1) = "1111", "<tccpay>" & sid & ",paySuccess," & f(3) & ",微信支付</tccpay>", "<tccpay>" & sid & ",PayFail,余额不足</tccpay>")
+        End If
+        Return ""
+    End Function
+End Class

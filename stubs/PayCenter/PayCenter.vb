@@ -17,6 +17,7 @@ Module PayCenter
     Private ReadOnly clients As New List(Of NetworkStream)
     Private ReadOnly appkeys As New List(Of String)
     Private ReadOnly lk As New Object
+    Private ReadOnly utf8 As New UTF8Encoding(False)
 
     Sub Main(ByVal args() As String)
         If args.Length > 0 Then iport = CInt(args(0))
@@ -162,11 +163,11 @@ Module PayCenter
     Private Function readlines(ByVal sname As String) As List(Of String)
         Dim sf As String = IO.Path.Combine(sdir, sname)
         If Not IO.File.Exists(sf) Then Return New List(Of String)
-        Return IO.File.ReadAllLines(sf, Encoding.UTF8).Where(Function(l) l.Trim <> "").ToList
+        Return IO.File.ReadAllLines(sf, utf8).Where(Function(l) l.Trim <> "").ToList
     End Function
 
     Private Sub writelines(ByVal sname As String, ByVal lines As List(Of String))
-        IO.File.WriteAllLines(IO.Path.Combine(sdir, sname), lines, Encoding.UTF8)
+        IO.File.WriteAllLines(IO.Path.Combine(sdir, sname), lines, utf8)
     End Sub
 
     Private Function findorder(ByVal sid As String) As String()
@@ -190,7 +191,7 @@ Module PayCenter
         codes(i) = scode & "=" & (dbal - dfee).ToString
         writelines("paycodes.txt", codes)
         Dim smethod As String = If(scode.StartsWith("1"), "微信支付", "支付宝支付")
-        IO.File.AppendAllText(IO.Path.Combine(sdir, "ledger.txt"), String.Join(",", sid, scode, dfee.ToString, smethod, sname, Format(Now, "yyyy-MM-dd HH:mm:ss"), "0") & vbLf, Encoding.UTF8)
+        IO.File.AppendAllText(IO.Path.Combine(sdir, "ledger.txt"), String.Join(",", sid, scode, dfee.ToString, smethod, sname, Format(Now, "yyyy-MM-dd HH:mm:ss"), "0") & vbLf, utf8)
         Return sid & ",paySuccess," & dfee.ToString & "," & smethod
     End Function
 
@@ -220,7 +221,7 @@ Module PayCenter
     ''' <summary>pay/mobile-refund and order/refund-query, signed with a merchant key that logged on.</summary>
     Private Sub serverefund(ByVal ctx As HttpListenerContext)
         Dim sbody As String
-        Using rd As New IO.StreamReader(ctx.Request.InputStream, Encoding.UTF8)
+        Using rd As New IO.StreamReader(ctx.Request.InputStream, utf8)
             sbody = rd.ReadToEnd
         End Using
         logit("http " & ctx.Request.Url.AbsolutePath & " " & sbody)

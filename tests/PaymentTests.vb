@@ -1,0 +1,49 @@
+Public Class PaymentTests
+    Private ReadOnly srecord As String = PathAdd(Application.StartupPath, "zf" & Format(Now, "yyyyMMdd") & ".txt")
+
+    Private Sub pay(ByVal f As Form1, ByVal scode As String, ByVal sfee As String)
+        callp(f, "dealbarzf", scode, "京B6789C", "2026-12-14 10:00:00", "2026-12-14 12:00:00", "2时0分", sfee, 1)
+    End Sub
+
+    <Fact>
+    Public Sub PaidScanAddsItsRowAndRecord()
+        If IO.File.Exists(srecord) Then IO.File.Delete(srecord)
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
+        Using f As Form1 = c.newform()
+            pay(f, "1111", "15")
+            Assert.Equal(1, c.count("<tccpay>K1,1111,"))
+            Assert.Equal(1, f.data1.Rows.Count)
+            Assert.Equal("微信支付", f.data1.Rows(0).Cells("zffs").Value)
+            Assert.Equal("15", f.txtwx.Text)
+            Assert.Matches("\t京B6789C\t2026-12-14 10:00:00\t2026-12-14 12:00:00\t2时0分\t15\t微信支付", IO.File.ReadAllText(srecord))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeclinedCodeAddsNoneAndShowsWhy()
+        If IO.File.Exists(srecord) Then IO.File.Delete(srecord)
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
+        Using f As Form1 = c.newform()
+            pay(f, "2222", "15")
+            Assert.Equal(1, c.count("<tccpay>"))
+            Assert.Equal(0, f.data1.Rows.Count)
+            Assert.Contains("余额不足", f.labts.Text)
+            Assert.False(IO.File.Exists(srecord))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FeeOutsideLimitsOrAlreadyPaidIsNotSent()
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
+        Using f As Form1 = c.newform("LTHFEE=5", "MTHFEE=100")
+            pay(f, "1111", "3")
+            pay(f, "1111", "200")
+            pay(f, "1111", "abc")
+            Assert.Equal(0, c.count("<tccpay>"))
+            pay(f, "1111", "15")
+            pay(f, "1111", "15")
+            Assert.Equal(1, c.count("<tccpay>"))
+            Assert.Contains("已支付", f.labts.Text)
+        End Using
+    End Sub
+End Class
