@@ -214,14 +214,15 @@ Partial Public Class Form1
                 If sh00.IndexOf("计费用时") > 0 Then
                     sh00q = sh00  '【枪6：05867871】计费用时：2秒
                     sh00 = sh00.Substring(sh00.IndexOf("【") + 1)
-                    sh3 = sh00.Substring(0, sh00.IndexOf("计费用时"))
+                    sh3 = sh00.Substring(0, sh00.IndexOf("】"))
                     sh3 = Trim(sh3)
-                    sh00 = sh00.Substring(sh00.IndexOf("：") + 1)
+                    sh00 = sh00.Substring(sh00.LastIndexOf("：") + 1)
                     sjh6 = sh00 : sjh6 = CInt(sh00)
                     sh1 = "" : sh1 = Format(Now, "yyyy-MM-dd HH:mm:ss") : dms6 = 0
-                    dms6 = CInt(sh00)
-                    ' The start time is now minus the logged duration, taken as minutes.
-                    sh2 = Format(DateAdd(DateInterval.Minute, -dms6, CDate(sh1)), "yyyy-MM-dd HH:mm:ss")
+                    dms6 = Val(sh00)
+                    ' The start time is now minus the logged duration, in seconds when it is
+                    ' given in 秒, else in minutes.
+                    sh2 = Format(DateAdd(If(sh00.Contains("秒"), DateInterval.Second, DateInterval.Minute), -dms6, CDate(sh1)), "yyyy-MM-dd HH:mm:ss")
                     ' The fee is on the line before the duration line, after its colon.
                     sh00 = sh0(m1 - 1)
                     s5 = ""
@@ -243,6 +244,7 @@ Partial Public Class Form1
                             setcontext2(tsfje, s5, "0")
                             setcontext2(toutinsj, sh2, "0")
                             setcontext2(toutsj, sh1, "0")
+                            arr1(0) = sh3 : arr1(1) = sjh6 : arr1(2) = s5 : arr1(3) = sh2 : arr1(4) = sh1 : arr1(5) = CStr(dDirectJe)
                             If ib1 = 0 Then
                                 dealbarzf(sewm, sh3, sh2, sh1, sjh6, s5, 1)
                                 Exit For
@@ -268,8 +270,9 @@ Partial Public Class Form1
             If sh00.IndexOf("Show LED text") > 0 Then
                 sh00q = sh00
                 sh00 = sh00.Substring(sh00.IndexOf("您好") + 2)
-                sh3 = Microsoft.VisualBasic.Left(sh00, 7)
-                sh00 = sh00.Substring(7)
+                ' A new-energy plate has an eighth letter or digit.
+                sh3 = Microsoft.VisualBasic.Left(sh00, If(sh00.Length > 7 AndAlso AscW(sh00(7)) < 128 AndAlso Char.IsLetterOrDigit(sh00(7)), 8, 7))
+                sh00 = sh00.Substring(sh3.Length)
                 s5 = sh00.Substring(0, sh00.IndexOf("需"))
                 ' Duration segments shorter than 5 characters are ignored. The first two
                 ' characters are dropped.
@@ -279,15 +282,15 @@ Partial Public Class Form1
                     ' with today's date.
                     ts1 = Format(Now, "yyyy-MM-dd") & " " & sh00q.Substring(6, 8)
                     dms6 = 0
-                    ' The hours before 时 become minutes. When 分 is present, the two characters
-                    ' after 时 are added. With no 时, IndexOf gives -1 and the minute read starts at
-                    ' 0. For example, "2时05分" gives 125 and "35分" gives 35.
+                    ' The hours before 时 become minutes. When 分 is present, the number after 时 is
+                    ' added. With no 时, IndexOf gives -1 and the minute read starts at 0. For
+                    ' example, "2时05分" and "2时5分" give 125 and "35分" gives 35.
                     If InStr(1, s5, "时") > 0 Then
                         dms6 = CInt(s5.Substring(0, s5.IndexOf("时")))
                     End If
                     dms6 = dms6 * 60
                     If InStr(1, s5, "分") > 0 Then
-                        dms6 = dms6 + CInt(s5.Substring(s5.IndexOf("时") + 1, 2))
+                        dms6 = dms6 + CInt(Val(s5.Substring(s5.IndexOf("时") + 1)))
                     End If
                     ' Entry time is the log time minus the duration. The log time itself is used
                     ' as the exit time.
@@ -308,6 +311,7 @@ Partial Public Class Form1
                             setcontext2(tsfje, ts2, "0")
                             setcontext2(toutinsj, sh4, "0")
                             setcontext2(toutsj, ts1, "0")
+                            arr1(0) = sh3 : arr1(1) = s5 : arr1(2) = ts2 : arr1(3) = sh4 : arr1(4) = ts1 : arr1(5) = CStr(dDirectJe)
                             If ib1 = 0 Then
                                 dealbarzf(sewm, sh3, sh4, ts1, s5, ts2, 1)
                                 Exit For
