@@ -216,9 +216,30 @@ Module Module2
 
     ''' <summary>
     ''' Posts the request (single quotes turned into JSON) to the payment platform at spath and
-    ''' returns the reply text {"code":"…","message":"…",…}.
+    ''' returns the reply text {"code":"…","message":"…",…}. The request is signed with the
+    ''' merchant key (header sign: MD5 of the text and sappkey); the platform's address is
+    ''' BASESET/PAYURL. A failed call gives a reply of that shape with a code other than 000000.
     ''' </summary>
     Public Function sgetjiamistr(ByVal sjson As String, ByVal spath As String) As String
-        Return "{""code"":""999999"",""message"":""not connected""}"
+        Try
+            Dim sbody As String = sjson.Replace("'", """")
+            Dim surl As String = Trim(cIni.GetValue("BASESET", "PAYURL", ""))
+            If surl = "" Then Return "{""code"":""999998"",""message"":""没有设置支付平台地址""}"
+            Using wc As New Net.WebClient
+                wc.Encoding = Text.Encoding.UTF8
+                wc.Headers(Net.HttpRequestHeader.ContentType) = "application/json"
+                wc.Headers("sign") = md5hex(sbody & sappkey)
+                Return wc.UploadString(surl.TrimEnd("/"c) & "/" & spath, sbody)
+            End Using
+        Catch ex As Exception
+            Return "{""code"":""999999"",""message"":""" & ex.Message.Replace("""", "'") & """}"
+        End Try
+    End Function
+
+    ''' <summary>The signature: MD5 of the text, upper-case hex.</summary>
+    Public Function md5hex(ByVal s As String) As String
+        Using md5 As Security.Cryptography.MD5 = Security.Cryptography.MD5.Create()
+            Return String.Concat(md5.ComputeHash(Text.Encoding.UTF8.GetBytes(s)).Select(Function(x) x.ToString("X2")))
+        End Using
     End Function
 End Module
