@@ -95,7 +95,8 @@ Public Class frmsfbz
         End If
         cIni.SetValue("FEESCALE", "TYPE", typ)
 
-        rst = "<tccsfbz>,1+临时车+" & tmpstr & "+0+" & ksrq & "+" & jsrq & "+" & numfd.Value.ToString & "+" & nummf.Value.ToString & vbTab & "</tccfsbz>" & vbCrLf
+        rst = "<tccsfbz>,1+临时车+" & tmpstr & "+0+" & ksrq & "+" & jsrq & "+" & numfd.Value.ToString & "+" & nummf.Value.ToString & vbTab & "</tccsfbz>" & vbCrLf
+        Form1.sendconmsg("<tccsfbz>" & sappkey & rst.Substring(rst.IndexOf(",")))
         MsgBox("保存完成")
     End Sub
 

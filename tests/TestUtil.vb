@@ -96,6 +96,7 @@ Class FakeCenter
         Dim f As New Form1
         f.Show()
         waitfor(Function() count("<logon_sucess>") > 0)
+        waitfor(Function() False, 300)
         Return f
     End Function
 

@@ -2,7 +2,9 @@
 ' program's TCP protocol (one message per write, the tag at offset 0, the order id in the comma
 ' field the program waits on), answers the logon, takes payments from its own pay codes, keeps
 ' a ledger, answers queries and e-coupons, serves the refund platform over HTTP and logs all it
-' receives. Typed on its console: getfee | phonepay USER,PLATE,FEE | send RAW | ledger | quit.
+' receives. Typed on its console: getfee | phonepay USER,PLATE,FEE | send RAW | update FILE |
+' ledger | quit. update sends FILE as a relay sends a program update (BBEGIN, DAT chunks, BEND);
+' over HTTP it also serves the files of its folder by name (GET /NAME).
 ' Files in its folder (the second argument, default the current one):
 '   paycodes.txt  CODE=BALANCE     a code starting 1 pays as 微信支付, any other as 支付宝支付
 '   coupons.txt   CODE=AMOUNT      a used coupon gets ",used" appended
@@ -53,6 +55,14 @@ Module PayCenter
                 push("<phonepay>" & sline.Substring(9).Trim & "</phonepay>" & vbCrLf)
             ElseIf sline.StartsWith("send ") Then
                 push(sline.Substring(5))
+            ElseIf sline.StartsWith("update ") Then
+                Dim b() As Byte = IO.File.ReadAllBytes(IO.Path.Combine(sdir, sline.Substring(7).Trim))
+                push("BBEGIN")
+                For i As Integer = 0 To b.Length - 1 Step 1000
+                    Dim n As Integer = Math.Min(1000, b.Length - i)
+                    pushbytes(Encoding.ASCII.GetBytes("DAT" & n.ToString("0000")).Concat(b.Skip(i).Take(n)).ToArray)
+                Next
+                push("BEND")
             ElseIf sline = "ledger" Then
                 For Each l As String In readlines("ledger.txt")
                     Console.WriteLine(l)
@@ -87,6 +97,15 @@ Module PayCenter
             Next
         End SyncLock
         logit("pushed to " & clients.Count & ": " & smsg.Trim)
+    End Sub
+
+    Private Sub pushbytes(ByVal b() As Byte)
+        SyncLock clients
+            For Each stm As NetworkStream In clients.ToArray
+                stm.Write(b, 0, b.Length)
+            Next
+        End SyncLock
+        Threading.Thread.Sleep(30)
     End Sub
 
     Private Sub send(ByVal stm As NetworkStream, ByVal smsg As String)
@@ -220,6 +239,18 @@ Module PayCenter
 
     ''' <summary>pay/mobile-refund and order/refund-query, signed with a merchant key that logged on.</summary>
     Private Sub serverefund(ByVal ctx As HttpListenerContext)
+        If ctx.Request.HttpMethod = "GET" Then
+            Dim sf As String = IO.Path.Combine(sdir, IO.Path.GetFileName(ctx.Request.Url.AbsolutePath))
+            logit("http GET " & sf)
+            If IO.File.Exists(sf) Then
+                Dim bf() As Byte = IO.File.ReadAllBytes(sf)
+                ctx.Response.OutputStream.Write(bf, 0, bf.Length)
+            Else
+                ctx.Response.StatusCode = 404
+            End If
+            ctx.Response.Close()
+            Return
+        End If
         Dim sbody As String
         Using rd As New IO.StreamReader(ctx.Request.InputStream, utf8)
             sbody = rd.ReadToEnd
