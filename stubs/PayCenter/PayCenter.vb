@@ -105,7 +105,7 @@ Module PayCenter
                 stm.Write(b, 0, b.Length)
             Next
         End SyncLock
-        Threading.Thread.Sleep(30)
+        Threading.Thread.Sleep(100)
     End Sub
 
     Private Sub send(ByVal stm As NetworkStream, ByVal smsg As String)
