@@ -111,3 +111,30 @@ Class FakeCenter
         Return ""
     End Function
 End Class
+
+Module BoxUtil
+    ''' <summary>Runs act while a watcher presses OK (or Yes) on every message box it opens.</summary>
+    Sub withboxes(ByVal act As Action)
+        Dim bstop As Boolean = False
+        Dim done As New HashSet(Of Form)
+        Dim th As New Threading.Thread(Sub()
+                                           Do Until bstop
+                                               Try
+                                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList.Where(Function(x) x.GetType.Name.Contains("MessageBox") And Not done.Contains(x))
+                                                       done.Add(box)
+                                                       box.BeginInvoke(New Action(Sub() box.Controls.OfType(Of Button).First(Function(b) b.Text = "OK" Or b.Text = "Yes").PerformClick()))
+                                                   Next
+                                               Catch ex As Exception
+                                               End Try
+                                               Threading.Thread.Sleep(100)
+                                           Loop
+                                       End Sub)
+        th.Start()
+        Try
+            act()
+        Finally
+            bstop = True
+            th.Join()
+        End Try
+    End Sub
+End Module
