@@ -76,7 +76,7 @@ Partial Public Class Form1
                 WindowState = FormWindowState.Normal
                 Focus()
                 tbar.Focus()
-            Else
+            ElseIf ib1 = 0 Then
                 ' A bad goods amount is reset to "0" so the next scan cannot reuse it.
                 If Not IsNumeric(sjsspje) Then closemsgwnd("frmscan") : sherrwnd("金额错误,请重新扫码") : arr1(0) = "" : arr1(1) = "" : arr1(2) = sjsspje : arr1(3) = "" : arr1(4) = "" : arr1(5) = CStr(dDirectJe) : sjsspje = "0" : Return arr1
                 If Val(sjsspje) <= 0 Then closemsgwnd("frmscan") : sherrwnd("金额错误,请重新扫码") : arr1(0) = "" : arr1(1) = "" : arr1(2) = sjsspje : arr1(3) = "" : arr1(4) = "" : arr1(5) = CStr(dDirectJe) : sjsspje = "0" : Return arr1

@@ -46,4 +46,19 @@ Public Class PaymentTests
             Assert.Contains("已支付", f.labts.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub GoodsAmountIsPaidByTradepayAndPollsPayNothing()
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
+        Using f As Form1 = c.newform("PAYTYPE=1")
+            f.comsp.Text = "饮料"
+            callp(f, "getsfinfo", 2, "")
+            f.tsfje.Text = "9.5"
+            callp(f, "tsfje_KeyDown", f.tsfje, New KeyEventArgs(Keys.Enter))
+            callp(f, "getsfinfo", 0, "1111")
+            Assert.Equal(1, c.count("<tradepay>"))
+            Assert.Equal(1, c.count("<tradepay>K1,1111,,9.5,"))
+            Assert.Equal("9.5", f.data2.Rows(0).Cells("SFJE2").Value)
+        End Using
+    End Sub
 End Class

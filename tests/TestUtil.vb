@@ -100,13 +100,14 @@ Class FakeCenter
         Return f
     End Function
 
-    ''' <summary>Logon and tccpay answers: code 1111 pays as 微信支付, any other is declined.</summary>
+    ''' <summary>Logon, tccpay and tradepay answers: code 1111 pays as 微信支付, any other is declined.</summary>
     Shared Function payanswer(ByVal m As String) As String
         Dim f() As String = m.Split(","c)
         If m.StartsWith("<logon_sucess>") Then Return "<logon_sucess>K1,ok</logon_sucess>"
-        If m.StartsWith("<tccpay>") Then
-            Dim sid As String = f(11).Split("<"c)(0)
-            Return If(f(1) = "1111", "<tccpay>" & sid & ",paySuccess," & f(3) & ",微信支付</tccpay>", "<tccpay>" & sid & ",PayFail,余额不足</tccpay>")
+        If m.StartsWith("<tccpay>") Or m.StartsWith("<tradepay>") Then
+            Dim stag As String = m.Substring(1, m.IndexOf(">") - 1)
+            Dim sid As String = f(If(stag = "tccpay", 11, 5)).Split("<"c)(0)
+            Return "<" & stag & ">" & sid & If(f(1) = "1111", ",paySuccess," & f(3) & ",微信支付", ",PayFail,余额不足") & "</" & stag & ">"
         End If
         Return ""
     End Function
