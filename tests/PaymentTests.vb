@@ -5,6 +5,54 @@ Public Class PaymentTests
         callp(f, "dealbarzf", scode, "京B6789C", "2026-12-14 10:00:00", "2026-12-14 12:00:00", "2时0分", sfee, 1)
     End Sub
 
+    ''' <summary>Scans the code into 扫码 as the scanner types it and waits for the payment to end.</summary>
+    Private Sub scan(ByVal f As Form1, ByVal c As FakeCenter, ByVal scode As String)
+        Dim n As Integer = c.got.Count
+        f.tbar.Text = scode
+        waitfor(Function() c.got.Count > n)
+        waitfor(Function() Not CBool(getp(f, "bDealPay")), 8000)
+    End Sub
+
+    ''' <summary>A charging window whose boxes hold the plate and the fee, GTWND items 2 and 6 (METHOD 1).</summary>
+    Private Function newboxes(ByVal c As FakeCenter, ByRef f As Form1) As Form
+        Dim toll As New Form With {.Text = "收费窗口"}
+        toll.Controls.Add(New TextBox With {.Text = "京B6789C"})
+        toll.Controls.Add(New TextBox With {.Text = "9"})
+        toll.Show()
+        f = c.newform("METHOD=1", "PROGTXT=收费窗口", "[GTWND]", "NUM2=1", "NUM6=2")
+        Return toll
+    End Function
+
+    <Fact>
+    Public Sub TypedAmountOutlivesTheWatcherAndIsPaid()
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer), f As Form1 = Nothing
+        Using toll As Form = newboxes(c, f)
+            f.tsfje.Focus()
+            f.tsfje.Text = "7"
+            callp(f, "Timerwin_Tick", Nothing, Nothing)
+            Assert.Equal("7", f.tsfje.Text)
+            callp(f, "tsfje_KeyDown", f.tsfje, New KeyEventArgs(Keys.Enter))
+            scan(f, c, "1111")
+            Assert.Equal(1, c.count("<tccpay>K1,1111,,7,"))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AfterTimer1TheNextCarPaysItsReadFee()
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer), f As Form1 = Nothing
+        Using toll As Form = newboxes(c, f)
+            f.tsfje.Text = "7"
+            callp(f, "tsfje_KeyDown", f.tsfje, New KeyEventArgs(Keys.Enter))
+            scan(f, c, "1111")
+            callp(f, "Timer1_Tick", Nothing, Nothing)
+            toll.Controls(1).Text = "6"
+            scan(f, c, "1111")
+            Assert.Equal(1, c.count("<tccpay>K1,1111,,6,"))
+            f.Dispose()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub PaidScanAddsItsRowAndRecord()
         If IO.File.Exists(srecord) Then IO.File.Delete(srecord)
@@ -59,6 +107,19 @@ Public Class PaymentTests
             Assert.Equal(1, c.count("<tradepay>"))
             Assert.Equal(1, c.count("<tradepay>K1,1111,,9.5,"))
             Assert.Equal("9.5", f.data2.Rows(0).Cells("SFJE2").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GoodsAmountReadByTheStartHotkeyIsPaidByTheScan()
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
+        Using f As Form1 = c.newform("PAYTYPE=1"), toll As Form = newtoll(New String() {"15"}, False)
+            saveitem(toll, 0, 6)
+            getsysini()
+            callp(f, "WndProc", Message.Create(f.Handle, &H312, New IntPtr(1), IntPtr.Zero))
+            Assert.Equal("15", f.tsfje.Text)
+            scan(f, c, "1111")
+            Assert.Equal(1, c.count("<tradepay>K1,1111,,15,"))
         End Using
     End Sub
 End Class

@@ -1,22 +1,4 @@
 Public Class RecognitionTests
-    Private Function newtoll(ByVal stexts() As String, ByVal binv As Boolean) As Form
-        Dim f As New Form With {.Text = "收费窗口", .StartPosition = FormStartPosition.Manual, .Location = New Point(100, 50), .ClientSize = New Size(420, 60 * stexts.Length), .BackColor = Color.White}
-        For i As Integer = 0 To stexts.Length - 1
-            f.Controls.Add(New Label With {.Text = stexts(i), .Location = New Point(10, 10 + i * 60), .Size = New Size(320, 40), .TextAlign = ContentAlignment.MiddleLeft, .Padding = New Padding(12, 0, 0, 0),
-                                           .Font = New Font("Droid Sans Fallback", 24, GraphicsUnit.Pixel), .BackColor = If(binv, Color.Black, Color.White), .ForeColor = If(binv, Color.White, Color.Black)})
-        Next
-        f.Show()
-        waitfor(Function() False, 500)
-        Return f
-    End Function
-
-    ''' <summary>Saves label i of the window as recognition item n, as Form2's 确定 does.</summary>
-    Private Sub saveitem(ByVal f As Form, ByVal i As Integer, ByVal n As Integer)
-        Dim r As Rectangle = f.Controls(i).RectangleToScreen(f.Controls(i).ClientRectangle)
-        cIni.SetValue("GPOS", "FX" & n, CStr(r.Left + 4)) : cIni.SetValue("GPOS", "FY" & n, CStr(r.Top + 2))
-        cIni.SetValue("GPOS", "LX" & n, CStr(r.Right - 2)) : cIni.SetValue("GPOS", "LY" & n, CStr(r.Bottom - 2))
-    End Sub
-
     <Fact>
     Public Sub ReadsPlateTimesAndFeeOverTheMovedChargingWindow()
         newini("PROGTXT=收费窗口")
