@@ -12,13 +12,14 @@ Public Class CommandTests
     End Sub
 
     <Fact>
-    Public Sub SetnorparaChangesTheIniAndTheGlobals()
+    Public Sub SetnorparaChangesTheIniTheGlobalsAndTheHotkey()
         Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
         Using f As Form1 = c.newform("METHOD=2")
-            sendmsg(c.stm, "<setnorpara>METHOD=4;GTWND/NUMXM=130</setnorpara>" & vbCrLf)
+            sendmsg(c.stm, "<setnorpara>METHOD=4;GTWND/NUMXM=130;HOTKEY=Y</setnorpara>" & vbCrLf)
             Assert.True(waitfor(Function() iMethod = 4))
             Assert.Equal("4", cIni.GetValue("BASESET", "METHOD", ""))
             Assert.Equal(130, inmainx)
+            Assert.True(waitfor(Function() f.tShotkey.Text = "Y"))
         End Using
     End Sub
 
