@@ -222,7 +222,9 @@ Partial Public Class Form1
                     dms6 = Val(sh00)
                     ' The start time is now minus the logged duration, in seconds when it is
                     ' given in 秒, else in minutes.
-                    sh2 = Format(DateAdd(If(sh00.Contains("秒"), DateInterval.Second, DateInterval.Minute), -dms6, CDate(sh1)), "yyyy-MM-dd HH:mm:ss")
+                    Dim iunit As DateInterval = DateInterval.Minute
+                    If sh00.Contains("秒") Then iunit = DateInterval.Second
+                    sh2 = Format(DateAdd(iunit, -dms6, CDate(sh1)), "yyyy-MM-dd HH:mm:ss")
                     ' The fee is on the line before the duration line, after its colon.
                     sh00 = sh0(m1 - 1)
                     s5 = ""
@@ -271,7 +273,8 @@ Partial Public Class Form1
                 sh00q = sh00
                 sh00 = sh00.Substring(sh00.IndexOf("您好") + 2)
                 ' A new-energy plate has an eighth letter or digit.
-                sh3 = Microsoft.VisualBasic.Left(sh00, If(sh00.Length > 7 AndAlso AscW(sh00(7)) < 128 AndAlso Char.IsLetterOrDigit(sh00(7)), 8, 7))
+                sh3 = Microsoft.VisualBasic.Left(sh00, 7)
+                If sh00.Length > 7 AndAlso AscW(sh00(7)) < 128 AndAlso Char.IsLetterOrDigit(sh00(7)) Then sh3 = Microsoft.VisualBasic.Left(sh00, 8)
                 sh00 = sh00.Substring(sh3.Length)
                 s5 = sh00.Substring(0, sh00.IndexOf("需"))
                 ' Duration segments shorter than 5 characters are ignored. The first two
@@ -478,7 +481,7 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            s5 = "退款失败" & s3
+            s5 = s3
         End If
         closemsgwnd("frmuser")
         ' dBackFee is cleared before the result is shown, so the amount cannot be refunded twice.

@@ -95,16 +95,15 @@ Module Module2
             If iSysSbms = 1 And hwnd <> 0 Then
                 Dim r As RECT
                 GetWindowRect(hwnd, r)
-                Dim ctl As Control = Control.FromHandle(New IntPtr(hwnd))
-                If iSysSbms2 = 1 And ctl IsNot Nothing Then
-                    Dim p As Point = ctl.PointToScreen(Point.Empty)
-                    r.Left = p.X : r.Top = p.Y
+                If iSysSbms2 = 1 Then
+                    Dim p As POINTAPI
+                    If ClientToScreen(hwnd, p) <> 0 Then r.Left = p.x : r.Top = p.y
                 End If
                 xm += r.Left : ym += r.Top
             End If
-            Using g As Graphics = Graphics.FromImage(bmp)
-                g.CopyFromScreen(x1 + xm, y1 + ym, 0, 0, bmp.Size)
-            End Using
+            Dim g As Graphics = Graphics.FromImage(bmp)
+            g.CopyFromScreen(x1 + xm, y1 + ym, 0, 0, bmp.Size)
+            g.Dispose()
             Return bmp
         Catch ex As Exception
             Return Nothing
@@ -152,8 +151,8 @@ Module Module2
     Public Function readsbitem(ByVal n As Integer, ByVal ilx As Integer) As String
         SyncLock sblock
             If arrsbpos(n, 2) <= arrsbpos(n, 0) Or arrsbpos(n, 3) <= arrsbpos(n, 1) Then Return ""
-            Dim stitle As String = cIni.GetValue("BASESET", If(n = 1, "PROGTXTIN", "PROGTXT"), "")
-            Dim ox As Integer = If(n = 1, inmainInx, inmainx), oy As Integer = If(n = 1, inmainIny, inmainy)
+            Dim stitle As String = cIni.GetValue("BASESET", "PROGTXT", ""), ox As Integer = inmainx, oy As Integer = inmainy
+            If n = 1 Then stitle = cIni.GetValue("BASESET", "PROGTXTIN", "") : ox = inmainInx : oy = inmainIny
             Dim liswnd As Integer = 0, xm As Integer = 0, ym As Integer = 0
             If Trim(stitle) <> "" Then liswnd = FindWindow(vbNullString, stitle)
             If liswnd > 0 Then
@@ -170,7 +169,8 @@ Module Module2
 
     ''' <summary>Item n's threshold, negative when its 小于 box is set.</summary>
     Private Function itemts(ByVal n As Integer) As Integer
-        Return If(arrsbpos(n, 5) = 1, -arrsbpos(n, 4), arrsbpos(n, 4))
+        If arrsbpos(n, 5) = 1 Then Return -arrsbpos(n, 4)
+        Return arrsbpos(n, 4)
     End Function
 
     ''' <summary>Reads item n at its plain screen coordinates, as frmset's 确定 captures it.</summary>
@@ -225,12 +225,13 @@ Module Module2
             Dim sbody As String = sjson.Replace("'", """")
             Dim surl As String = Trim(cIni.GetValue("BASESET", "PAYURL", ""))
             If surl = "" Then Return "{""code"":""999998"",""message"":""没有设置支付平台地址""}"
-            Using wc As New Net.WebClient
-                wc.Encoding = Text.Encoding.UTF8
-                wc.Headers(Net.HttpRequestHeader.ContentType) = "application/json"
-                wc.Headers("sign") = md5hex(sbody & sappkey)
-                Return wc.UploadString(surl.TrimEnd("/"c) & "/" & spath, sbody)
-            End Using
+            Dim wc As New Net.WebClient
+            wc.Encoding = Text.Encoding.UTF8
+            wc.Headers(Net.HttpRequestHeader.ContentType) = "application/json"
+            wc.Headers("sign") = md5hex(sbody & sappkey)
+            Dim sret As String = wc.UploadString(surl.TrimEnd("/"c) & "/" & spath, sbody)
+            wc.Dispose()
+            Return sret
         Catch ex As Exception
             Return "{""code"":""999999"",""message"":""" & ex.Message.Replace("""", "'") & """}"
         End Try
@@ -238,8 +239,9 @@ Module Module2
 
     ''' <summary>The signature: MD5 of the text, upper-case hex.</summary>
     Public Function md5hex(ByVal s As String) As String
-        Using md5 As Security.Cryptography.MD5 = Security.Cryptography.MD5.Create()
-            Return String.Concat(md5.ComputeHash(Text.Encoding.UTF8.GetBytes(s)).Select(Function(x) x.ToString("X2")))
-        End Using
+        Dim md5 As Security.Cryptography.MD5 = Security.Cryptography.MD5.Create()
+        Dim b() As Byte = md5.ComputeHash(Text.Encoding.UTF8.GetBytes(s))
+        md5.Clear()
+        Return BitConverter.ToString(b).Replace("-", "")
     End Function
 End Module
