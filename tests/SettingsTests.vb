@@ -38,7 +38,6 @@ Public Class SettingsTests
     Public Sub FeeScaleIsSavedLoadedAndSent()
         Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
         newini("SERVERIP=127.0.0.1", "SERVERPORT=" & c.port, "PKEY=K1")
-        Global.Aldatro.My.MyProject.Forms.Form1 = Nothing
         Global.Aldatro.My.MyProject.Forms.Form1.Show()
         Assert.True(waitfor(Function() c.count("<logon_sucess>") > 0))
         waitfor(Function() False, 300)

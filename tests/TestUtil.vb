@@ -3,8 +3,12 @@ Imports System.Reflection
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Module TestUtil
-    ''' <summary>A fresh hxtccsvr.ini holding only the given BASESET keys ("KEY=value" each).</summary>
+    ''' <summary>
+    ''' A fresh hxtccsvr.ini holding only the given BASESET keys ("KEY=value" each), and no main
+    ''' window that closing frmset in an earlier test opened, whose session would follow the ini.
+    ''' </summary>
     Sub newini(ParamArray keys() As String)
+        Global.Aldatro.My.MyProject.Forms.Form1 = Nothing
         Dim sfile As String = PathAdd(Application.StartupPath, "hxtccsvr.ini")
         IO.File.WriteAllText(sfile, "[BASESET]" & vbCrLf & String.Join(vbCrLf, keys) & vbCrLf)
         getsysini()
