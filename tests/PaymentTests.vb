@@ -13,43 +13,27 @@ Public Class PaymentTests
         waitfor(Function() Not CBool(getp(f, "bDealPay")), 8000)
     End Sub
 
-    ''' <summary>A charging window whose boxes hold the plate and the fee, GTWND items 2 and 6 (METHOD 1).</summary>
-    Private Function newboxes(ByVal c As FakeCenter, ByRef f As Form1) As Form
-        Dim toll As New Form With {.Text = "收费窗口"}
-        toll.Controls.Add(New TextBox With {.Text = "京B6789C"})
-        toll.Controls.Add(New TextBox With {.Text = "9"})
-        toll.Show()
-        f = c.newform("METHOD=1", "PROGTXT=收费窗口", "[GTWND]", "NUM2=1", "NUM6=2")
-        Return toll
-    End Function
-
     <Fact>
-    Public Sub TypedAmountOutlivesTheWatcherAndIsPaid()
-        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer), f As Form1 = Nothing
-        Using toll As Form = newboxes(c, f)
-            f.tsfje.Focus()
-            f.tsfje.Text = "7"
-            callp(f, "Timerwin_Tick", Nothing, Nothing)
-            Assert.Equal("7", f.tsfje.Text)
-            callp(f, "tsfje_KeyDown", f.tsfje, New KeyEventArgs(Keys.Enter))
-            scan(f, c, "1111")
-            Assert.Equal(1, c.count("<tccpay>K1,1111,,7,"))
-            f.Dispose()
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub AfterTimer1TheNextCarPaysItsReadFee()
-        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer), f As Form1 = Nothing
-        Using toll As Form = newboxes(c, f)
-            f.tsfje.Text = "7"
-            callp(f, "tsfje_KeyDown", f.tsfje, New KeyEventArgs(Keys.Enter))
-            scan(f, c, "1111")
-            callp(f, "Timer1_Tick", Nothing, Nothing)
-            toll.Controls(1).Text = "6"
-            scan(f, c, "1111")
-            Assert.Equal(1, c.count("<tccpay>K1,1111,,6,"))
-            f.Dispose()
+    Public Sub TypedAmountOutlivesTheWatcherIsPaidAndTimer1LeavesTheNextCarItsFee()
+        Dim c As New FakeCenter(AddressOf FakeCenter.payanswer)
+        Using toll As New Form
+            toll.Text = "收费窗口"
+            toll.Controls.Add(New TextBox With {.Text = "京B6789C"})
+            toll.Controls.Add(New TextBox With {.Text = "9"})
+            toll.Show()
+            Using f As Form1 = c.newform("METHOD=1", "PROGTXT=收费窗口", "[GTWND]", "NUM2=1", "NUM6=2")
+                f.tsfje.Focus()
+                f.tsfje.Text = "7"
+                callp(f, "Timerwin_Tick", Nothing, Nothing)
+                Assert.Equal("7", f.tsfje.Text)
+                callp(f, "tsfje_KeyDown", f.tsfje, New KeyEventArgs(Keys.Enter))
+                scan(f, c, "1111")
+                Assert.Equal(1, c.count("<tccpay>K1,1111,,7,"))
+                callp(f, "Timer1_Tick", Nothing, Nothing)
+                toll.Controls(1).Text = "6"
+                scan(f, c, "1111")
+                Assert.Equal(1, c.count("<tccpay>K1,1111,,6,"))
+            End Using
         End Using
     End Sub
 
