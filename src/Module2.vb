@@ -151,8 +151,9 @@ Module Module2
     Public Function readsbitem(ByVal n As Integer, ByVal ilx As Integer) As String
         SyncLock sblock
             If arrsbpos(n, 2) <= arrsbpos(n, 0) Or arrsbpos(n, 3) <= arrsbpos(n, 1) Then Return ""
-            Dim stitle As String = cIni.GetValue("BASESET", "PROGTXT", ""), ox As Integer = inmainx, oy As Integer = inmainy
-            If n = 1 Then stitle = cIni.GetValue("BASESET", "PROGTXTIN", "") : ox = inmainInx : oy = inmainIny
+            Dim skey As String = "PROGTXT", ox As Integer = inmainx, oy As Integer = inmainy
+            If n = 1 Then skey = "PROGTXTIN" : ox = inmainInx : oy = inmainIny
+            Dim stitle As String = cIni.GetValue("BASESET", skey, "")
             Dim liswnd As Integer = 0, xm As Integer = 0, ym As Integer = 0
             If Trim(stitle) <> "" Then liswnd = FindWindow(vbNullString, stitle)
             If liswnd > 0 Then
