@@ -603,8 +603,8 @@ Public Class Form2
     ''' top-level window, whose title is what FindWindow matches later.
     ''' </summary>
     Private Sub cmdget_Click(sender As Object, e As EventArgs) Handles cmdget.Click
-        Dim ptx As Integer = CInt(tmx1.Text)
-        Dim pty As Integer = CInt(tmy1.Text)
+        Dim ptx As Integer = CInt(Val(tmx1.Text))
+        Dim pty As Integer = CInt(Val(tmy1.Text))
         Dim tmphwnd As Integer
         tmphwnd = WindowFromPoint(ptx, pty)
         If tmphwnd = 0 Then : MsgBox("没有找到窗口") : Exit Sub
@@ -638,9 +638,10 @@ Public Class Form2
             xcls = txtwndtxt.Text
             lDeschwnd = FindWindow(vbNullString, xcls)
         Else
-            Dim ptx As Integer = CInt(tmx1.Text)
-            Dim pty As Integer = CInt(tmy1.Text)
+            Dim ptx As Integer = CInt(Val(tmx1.Text))
+            Dim pty As Integer = CInt(Val(tmy1.Text))
             thwnd = WindowFromPoint(ptx, pty)
+            lDeschwnd = thwnd
         End If
         Dim syy As String = "0"
         If chknomin.Checked Then
@@ -817,8 +818,8 @@ Public Class Form2
     End Sub
 
     Private Sub cmdget0_Click(sender As Object, e As EventArgs) Handles cmdget0.Click
-        Dim ptx As Integer = CInt(tmx1.Text)
-        Dim pty As Integer = CInt(tmy1.Text)
+        Dim ptx As Integer = CInt(Val(tmx1.Text))
+        Dim pty As Integer = CInt(Val(tmy1.Text))
         Dim tmphwnd As Integer
         tmphwnd = WindowFromPoint(ptx, pty)
         If tmphwnd = 0 Then : MsgBox("没有找到窗口") : Exit Sub
@@ -849,9 +850,10 @@ Public Class Form2
         If igetwndmode = 0 Then
             lDeschwnd0 = FindWindow(vbNullString, clspro)
         Else
-            Dim ptx As Integer = CInt(tmx1.Text)
-            Dim pty As Integer = CInt(tmy1.Text)
+            Dim ptx As Integer = CInt(Val(tmx1.Text))
+            Dim pty As Integer = CInt(Val(tmy1.Text))
             thwnd = WindowFromPoint(ptx, pty)
+            lDeschwnd0 = thwnd
         End If
         Dim wndrt As RECT
         GetWindowRect(lDeschwnd0, wndrt)

@@ -118,6 +118,7 @@ Public Class Form3
         getsubwnd = 0
         ListBox1.Items.Clear()
         ino = 1
+        ReDim arrhwnd(1000)
         ' The handle arrives converted to a string. "0" means FindWindow found no window with that
         ' exact title, and the list is left empty.
         If hpwnd <> "" And hpwnd <> "0" Then
@@ -396,18 +397,19 @@ no6:
             Return
         End If
         Dim solp, iss As Integer
-        solp = ListBox1.SelectedIndex
+        ' The search starts after the selected item, so a second click finds the next match.
+        solp = ListBox1.SelectedIndex + 1
         If solp < 0 Then
             solp = 0
         End If
         ' With no selection, or the last item selected, the search starts again from the top.
-        If solp >= ListBox1.Items.Count - 1 Then
+        If solp > ListBox1.Items.Count - 1 Then
             solp = 0
         End If
         For iss = solp To ListBox1.Items.Count - 1 Step 1
-            ' Option Compare Text makes the search case-insensitive. *, ?, # and [ typed into
-            ' TextBox1 act as Like wildcards.
-            If ListBox1.Items(iss) Like "*" + Trim(TextBox1.Text) + "*" Then
+            ' Option Compare Text makes the search case-insensitive. *, ? and # typed into
+            ' TextBox1 act as Like wildcards; a [ is matched as itself.
+            If ListBox1.Items(iss) Like "*" + Trim(TextBox1.Text).Replace("[", "[[]") + "*" Then
                 ListBox1.SelectedIndex = iss
                 Exit For
             End If
@@ -531,6 +533,8 @@ no6:
         End If
         hLastwnd = hwindl
         If hwindl = 0 Then
+            SetROP2(hscreenDC, oldROP)
+            ReleaseDC(hwndScreen, hscreenDC)
             Exit Sub
         End If
         Dim r As New RECT

@@ -312,11 +312,8 @@ Partial Public Class frmset
 
         cIni.SetValue("BASESET", "DOORNO", numno.Value.ToString)
 
-        ' The hotkeys are already written when the checks below exit early. Saving stops there,
-        ' and saveqrfs and getsysini are not run.
-        cIni.SetValue("BASESET", "SCANHOTKEY", thotkey.Text.ToUpper)
-        cIni.SetValue("BASESET", "BACKHOTKEY", thotkey2.Text.ToUpper)
-
+        ' The hotkeys are written only after the checks below. A check that fails stops saving
+        ' there, and saveqrfs and getsysini are not run.
         If Trim(thotkey.Text.ToUpper) <> "" And Trim(thotkey.Text.ToUpper) = Trim(thotkey2.Text.ToUpper) Then
             MsgBox("扫码热键和退款热键不能相同！")
             Exit Sub
@@ -328,6 +325,8 @@ Partial Public Class frmset
             MsgBox("启动热键和扫码热键不能相同！")
             Exit Sub
         End If
+        cIni.SetValue("BASESET", "SCANHOTKEY", thotkey.Text.ToUpper)
+        cIni.SetValue("BASESET", "BACKHOTKEY", thotkey2.Text.ToUpper)
 
         If chkhotscan.Checked Then
             mval = "1"
@@ -338,11 +337,11 @@ Partial Public Class frmset
         End If
         cIni.SetValue("BASESET", "USESCANHOTKEY", CStr(mval))
 
-        cIni.SetValue("BASESET", "DZQHOTKEY", tdzqkey.Text.ToUpper)
         If Trim(thotkey.Text.ToUpper) <> "" And Trim(thotkey.Text.ToUpper) = Trim(tdzqkey.Text.ToUpper) Then
             MsgBox("启动热键和电子券热键不能相同！")
             Exit Sub
         End If
+        cIni.SetValue("BASESET", "DZQHOTKEY", tdzqkey.Text.ToUpper)
 
         cIni.SetValue("BASESET", "BANKCODE", tsbcode.Text)
         cIni.SetValue("BASESET", "TKBANKCODE", ttkcode.Text)
@@ -385,9 +384,9 @@ Partial Public Class frmset
         If chkctrl.Checked Then mval = "1"
         cIni.SetValue("BASESET", "SCANCTRL", CStr(mval))
 
-        ' An early exit inside saveqrfs returns here, so getsysini and the completion message
-        ' still run.
-        saveqrfs()
+        ' A check that fails inside saveqrfs stops saving here, before getsysini and the
+        ' completion message.
+        If Not saveqrfs() Then Exit Sub
 
         getsysini()
         MsgBox("保存完成！请重新启动软件！")
@@ -435,7 +434,7 @@ Partial Public Class frmset
     End Sub
 
     Private Sub cmdqrfs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdqrfs.Click
-        saveqrfs()
+        If Not saveqrfs() Then Exit Sub
         MsgBox("保存完成！")
 
     End Sub
@@ -444,12 +443,12 @@ Partial Public Class frmset
     ''' Shared by Button1_Click and cmdqrfs_Click. An empty OPENKEY or OPENCLICK is what frmset_Load
     ''' reads as that mode being off.
     ''' </summary>
-    Private Sub saveqrfs()
+    Private Function saveqrfs() As Boolean
         If rdqr1.Checked Then
 
             If comkjj.SelectedIndex < 0 Then
                 MsgBox("请选择快捷键！")
-                Exit Sub
+                Return False
             End If
 
             cIni.SetValue("BASESET", "OPENKEY", comkjj.SelectedIndex.ToString)
@@ -466,12 +465,12 @@ Partial Public Class frmset
         If rdqr2.Checked Then
             If Not IsNumeric(tmousex.Text) Or Not IsNumeric(tmousey.Text) Then
                 MsgBox("请设置鼠标点击的坐标！")
-                Exit Sub
+                Return False
             End If
             ' This compares text, so only the exact string "0" is rejected here.
             If tmousex.Text = "0" Or tmousey.Text = "0" Then
                 MsgBox("鼠标点击的坐标不能是0！")
-                Exit Sub
+                Return False
             End If
             cIni.SetValue("BASESET", "OPENCLICK", "100")
             cIni.SetValue("BASESET", "FEEBUTX", tmousex.Text)
@@ -492,8 +491,8 @@ Partial Public Class frmset
         Else
             cIni.SetValue("BASESET", "OPENCLICK", "")
         End If
-
-    End Sub
+        Return True
+    End Function
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Screen coordinates of the cursor, shown so the click positions can be read off and typed

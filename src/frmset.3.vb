@@ -112,9 +112,9 @@ Partial Public Class frmset
 		Dim ex As Integer
 		Dim ey As Integer
 
-		' Option Strict Off converts the text implicitly. Non-numeric input throws here.
-		ex = tmx1.Text
-		ey = tmy1.Text
+		' Empty or non-numeric input reads as 0.
+		ex = Val(tmx1.Text)
+		ey = Val(tmy1.Text)
 		Dim h As Integer 'MAIN HWND
 		h = WindowFromPoint(ex, ey)
 		If h = 0 Then
@@ -147,8 +147,7 @@ Partial Public Class frmset
 		Dim tRect As RECT
 		Dim ss As String
 		cIni.SetValue("BASESET", "PROGTXT", Trim(txtwndtxt.Text))
-		' In the other mode, lDeschwnd keeps the handle from the last cmdget click, or 0 if there
-		' was none.
+		' In the other mode, lDeschwnd is the window under the point in tmx1/tmy1.
 		If igetwndmode = 0 Then
 			ss = txtwndtxt.Text
 			' FindWindow needs an exact match on the full title.
@@ -157,9 +156,14 @@ Partial Public Class frmset
 			Dim i As Integer
 			Dim j As Integer
 			Dim wnd As Integer
-			i = CType(tmx1.Text, Integer)
-			j = CType(tmy1.Text, Integer)
+			i = Val(tmx1.Text)
+			j = Val(tmy1.Text)
 			wnd = WindowFromPoint(i, j)
+			lDeschwnd = wnd
+		End If
+		If lDeschwnd = 0 Then
+			MsgBox("没有找到窗口")
+			Exit Sub
 		End If
 		bootresult = "0"
 		GetWindowRect(lDeschwnd, tRect)

@@ -8,6 +8,15 @@ Public Class SettingsTests
         f.comyyms.SelectedIndex = 2
         f.rd1.Checked = True
         f.tpaysvr.Text = "127.0.0.1"
+        f.thotkey.Text = "X" : f.thotkey2.Text = "X"
+        withboxes(Sub() f.Button1.PerformClick())
+        Assert.Equal("", cIni.GetValue("BASESET", "SCANHOTKEY", ""))
+        f.thotkey2.Text = "" : f.tdzqkey.Text = "X"
+        withboxes(Sub() f.Button1.PerformClick())
+        Assert.Equal("", cIni.GetValue("BASESET", "DZQHOTKEY", ""))
+        f.tdzqkey.Text = ""
+        f.tmx1.Text = ""
+        withboxes(Sub() f.cmdget.PerformClick())
         withboxes(Sub() f.Button1.PerformClick())
         Assert.Equal("KEY12345", sappkey)
         Assert.Equal(2, iMethod)
@@ -24,6 +33,9 @@ Public Class SettingsTests
             f.x1.Text = "10" : f.y1.Text = "20" : f.x2.Text = "110" : f.y2.Text = "50"
             f.numyz.Value = 150 : f.chklt.Checked = True
             withboxes(Sub() f.Button3.PerformClick())
+            f.tmx1.Text = "" : f.tmy1.Text = ""
+            withboxes(Sub() f.cmdget.PerformClick())
+            withboxes(Sub() f.cmdget0.PerformClick())
         End Using
         Using f As New Form2
             f.Show()

@@ -25,6 +25,15 @@ Public Class WindowReadTests
             f3.Button3.PerformClick()
             Assert.Equal("35", f3.da6.Text)
             Assert.Equal(1, npress)
+            Dim tb As Control = pnl.Controls(1)
+            pnl.Controls.Remove(tb)
+            f3.num0.Value = items.Count
+            f3.Button1.PerformClick()
+            f3.Button3.PerformClick()
+            Assert.Equal("NN", f3.da0.Text)
+            pnl.Controls.Add(tb) : pnl.Controls.SetChildIndex(tb, 1)
+            f3.TextBox1.Text = "["
+            f3.Button4.PerformClick()
         End Using
         Using f As New Form1
             f.Show()
