@@ -339,7 +339,7 @@ gotonixwidsm:
                     End If
                 Next
                 ' AndAlso keeps the jmaxb+3 reads inside the lists.
-                If jmaxb < ifndwid.Length - 3 AndAlso (ilx > 1 And min = 1 And sdat(jmaxb, UBound(sdat, 2) - 1) = 0 And sdat(jmaxb, 0) = 0 And sdat(jmaxb + 1, UBound(sdat, 2) - 1) = 0 And sdat(jmaxb + 1, 0) = 0 And ifndmidx(jmaxb) = ifndmidx(jmaxb + 1) And ifndmidx(jmaxb) = ifndmidx(jmaxb + 2) And ifndmidx(jmaxb) = ifndmidx(jmaxb + 3)) AndAlso _
+                If jmaxb < ifndwid.Length - 3 AndAlso (ilx > 1 And min = 1 And sdat(ifndwid(jmaxb), UBound(sdat, 2) - 1) = 0 And sdat(ifndwid(jmaxb), 0) = 0 And sdat(ifndwid(jmaxb + 1), UBound(sdat, 2) - 1) = 0 And sdat(ifndwid(jmaxb + 1), 0) = 0 And ifndmidx(jmaxb) = ifndmidx(jmaxb + 1) And ifndmidx(jmaxb) = ifndmidx(jmaxb + 2) And ifndmidx(jmaxb) = ifndmidx(jmaxb + 3)) AndAlso _
                     sdat(ifndwid(jmaxb) - 1, UBound(sdat, 2)) < 3 Then          ''add at 2012/5/7
                     istar = ifndwid(jmaxb) - 1
                     Exit For
@@ -617,7 +617,7 @@ gotomarki:
             ' Keeps the right edge from falling below the new left edge when the cut reaches the
             ' end of the window.
             If iMdrgh < iMdlft Then
-                iMdrgh = iMdlft + istar
+                iMdrgh = iMdlft
             End If
             splittwo = retdat
         End If

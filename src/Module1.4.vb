@@ -69,7 +69,9 @@ Partial Module Module1
                     If iycol(i2 - ipretop) = 0 Then iZeroCol2 = i2 - ipretop
                 End If
                 If iyfstx(i2 - ipretop) = -1 Then iyfstx(i2 - ipretop) = 0
-                If ipretop2 < 3 Then 'ipretop2=0表示全无；1表示横短线；2表示横长线
+                If ipretop2 < 0 Then
+                    ipretop2 = 0
+                ElseIf ipretop2 < 3 Then 'ipretop2=0表示全无；1表示横短线；2表示横长线
                     Dim i1 As Integer, i4 As Integer, i5 As Integer
                     ' Half the width. For example, an 11-column cut gives 5, and i4 and i5 are
                     ' 1-based.

@@ -47,8 +47,9 @@ Partial Module Module1
                     Next
                 End If
                 If (by > 0) Then
-                    ' Equal iyfsty over the last four columns separates 钟 from 秒.
-                    If (iyfsty(byq) = iyfsty(byq - 1) And iyfsty(byq) = iyfsty(byq - 2) And iyfsty(byq) = iyfsty(byq - 3)) Then
+                    ' Equal iyfsty over the last four columns separates 钟 from 秒. With fewer than
+                    ' four, it is 秒.
+                    If byq > 2 AndAlso (iyfsty(byq) = iyfsty(byq - 1) And iyfsty(byq) = iyfsty(byq - 2) And iyfsty(byq) = iyfsty(byq - 3)) Then
                         mstr = "钟" : Return mstr
                     Else
                         mstr = "秒" : Return mstr

@@ -375,7 +375,7 @@ Partial Module Module1
                         GoTo treboth
                     End If
 
-                    For i2 = imaxhei - 1 To ix02 + 1
+                    For i2 = imaxhei - 1 To ix02 + 1 Step -1
                         If iyfsty0(i2) >= 2 Then
                             GoTo treboth
                         End If
@@ -545,7 +545,7 @@ Partial Module Module1
 
                             Next
 
-                            If arrLx.Length = 2 AndAlso arrLx(0) = 3 And arrLx(1) = 6 Then
+                            If arrLx.Length = 2 AndAlso (arrLx(0) = 3 And arrLx(1) = 6) Then
                                 If iyfsty0(1) = iyfsty0(2) And iyfsty0(1) = iyfsty0(imaxhei) And iyfsty0(1) = iyfsty0(imaxhei - 1) And iyfstx2(1) = iyfstx2(2) And iyfstx2(1) = iyfstx2(imaxhei) Then
                                     GoTo treboth
 
@@ -748,7 +748,7 @@ Partial Module Module1
 
                             ' N set here does not jump to treboth, so the tests after treend still
                             ' run and can replace it.
-                            If arrLx.Length = 3 AndAlso arrLx(0) = 3 And arrLx(1) = 6 And arrLx(2) = 3 And arrHei(0) > arrHei(1) + 1 And arrHei(2) > arrHei(1) + 1 Then
+                            If arrLx.Length = 3 AndAlso (arrLx(0) = 3 And arrLx(1) = 6 And arrLx(2) = 3 And arrHei(0) > arrHei(1) + 1 And arrHei(2) > arrHei(1) + 1) Then
                                 rtn = "N"
                             End If
                         End If

@@ -972,7 +972,7 @@ kkkk:
                                         just7 = "2"
                                     ElseIf iyfstx(1) <= iyfstx(0) And iyfsty0(1) > 0 And iyfsty(0) = iyfsty(1) And iyfsty(0) = iyfsty(2) And iyfsty(0) = iyfsty(3) Then
                                         just7 = "2"
-                                    ElseIf iyfsty(iFir + 1) > iyfsty(iFir) And iyfsty(iFir + 2) > iyfsty(iFir) Then
+                                    ElseIf iFir >= 0 AndAlso (iyfsty(iFir + 1) > iyfsty(iFir) And iyfsty(iFir + 2) > iyfsty(iFir)) Then
                                         just7 = "2"
                                     Else
                                         just7 = "Z"
@@ -1125,7 +1125,7 @@ kkkk:
                         bjjdf = True
                         iSt1 = 0
                         For i1 = 1 To imcr5 - 1
-                            If iyfsty0(i1) <= iMdlft + 3 Then
+                            If iyfstx(i1) <= iMdlft + 3 Then
                                 bjjdf = False : Exit For
                             End If
                             If iyfsty0(i1) = 0 And iyfstx(i1) >= iMdrgh - 1 Then

@@ -411,7 +411,7 @@ AA:
             End If
 
             If icur >= 1 Then
-                If jcur > 1 Then
+                If jcur >= 1 Then
                     If tmp1(icur - 1, jcur - 1) = 1 Then
                         setchrdata(tmp1, icur - 1, jcur - 1)
                     End If

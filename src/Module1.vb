@@ -92,7 +92,7 @@ Partial Module Module1
             ' 100. On ties the rightmost column wins, and if no value is under 100, startx
             ' stays. For a 200-column box this searches iMdlft+30 to iMdlft+50.
             For kkk = iMdlft + ((iMdrgh - iMdlft) * 0.15) To iMdlft + ((iMdrgh - iMdlft) * 0.25)
-                If arrchr(kkk, UBound(arrchr, 2)) <= k Then
+                If arrchr(kkk, UBound(arrchr, 2)) <= k And arrchr(kkk, UBound(arrchr, 2)) < 100 Then
                     k = arrchr(kkk, UBound(arrchr, 2)) : startx = kkk
                 End If
             Next
@@ -369,7 +369,7 @@ Partial Module Module1
                             If chrstr <> "" Then
                                 If chrstr = "(" And stailstr Like "(*" And strtxt.Length >= 7 Then Exit While
                                 wxtnum = Right(chrstr, 1)
-                                If Not (ilx = 2) And Not (ilx = 3) And (wxtnum >= "0" And wxtnum <= "9" And wxtnum <> "1") Or (wxtnum >= "A" And wxtnum <= "Z" And wxtnum <> "M" And wxtnum <> "Q" And wxtnum <> "W") Then
+                                If Not (ilx = 2) And Not (ilx = 3) And ((wxtnum >= "0" And wxtnum <= "9" And wxtnum <> "1") Or (wxtnum >= "A" And wxtnum <= "Z" And wxtnum <> "M" And wxtnum <> "Q" And wxtnum <> "W")) Then
                                     If chrwid < (iMdrgh - iMdlft + 1) Or (ilx > 1 And strtxt = "") Or (ilx <= 1 And Len(strtxt) = 1) Then
                                         ' J keeps chrwid when chrwid is already at least twice
                                         ' its width.

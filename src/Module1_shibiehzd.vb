@@ -329,7 +329,7 @@ Partial Module Module1
 
                 ' And binds tighter than Or, so this reads as (arrLx(0) > 3 And ...) Or (arrLx(1)
                 ' > 3 And ...).
-                If arrLx.Length > 5 And (arrLx(0) > 3 And iyfstx(0) < iMdlft + 5 Or arrLx(1) > 3 And iyfstx(arrHei(1)) < iMdlft + 5) And iyfsty(kk) < iMdrgh Then
+                If arrLx.Length > 5 And (arrLx(0) > 3 And iyfstx(0) < iMdlft + 5 Or arrLx(1) > 3 And iyfstx(arrfst(1)) < iMdlft + 5) And iyfsty(kk) < iMdrgh Then
                     If arrLx(UBound(arrLx) - 1) = 7 And arrHei(UBound(arrHei) - 1) > arrHei(UBound(arrHei)) Then
 
                         If arrHei(UBound(arrHei) - 1) + arrHei(UBound(arrHei)) >= kk * 0.4 - 1 Then
