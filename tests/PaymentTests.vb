@@ -47,6 +47,7 @@ Public Class PaymentTests
             Assert.Equal(1, f.data1.Rows.Count)
             Assert.Equal("微信支付", f.data1.Rows(0).Cells("zffs").Value)
             Assert.Equal("15", f.txtwx.Text)
+            Assert.True(waitfor(Function() f.labsj.Text.EndsWith(",paySuccess,15,微信支付</tccpay>" & vbCrLf, StringComparison.Ordinal)))
             Assert.Matches("\t京B6789C\t2026-12-14 10:00:00\t2026-12-14 12:00:00\t2时0分\t15\t微信支付", IO.File.ReadAllText(srecord))
         End Using
     End Sub
