@@ -441,7 +441,7 @@ Partial Public Class frmset
 
     ''' <summary>
     ''' Shared by Button1_Click and cmdqrfs_Click. An empty OPENKEY or OPENCLICK is what frmset_Load
-    ''' reads as that mode being off.
+    ''' reads as that mode being off. False, after its message, when a check fails.
     ''' </summary>
     Private Function saveqrfs() As Boolean
         If rdqr1.Checked Then
