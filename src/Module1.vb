@@ -25,7 +25,7 @@ Partial Module Module1
         iMdtop = 10000
         iMdrgh = 0
         iMdbot = 0
-        arrchr = Raed_Format24bppRgb(timg, ithvalue, ilx)
+        arrchr = Read_Format24bppRgb(timg, ithvalue, ilx)
         If iallpnt <= 17 Then Exit Function
         If arrchr Is Nothing Then Exit Function
         nextx = 0

@@ -7,7 +7,7 @@ Partial Module Module1
     ''' for background, the last row holds each column's ink count and the last column stays 0.
     ''' Sets iallpnt and widens the ink box iMdlft, iMdtop, iMdrgh, iMdbot.
     ''' </summary>
-    Public Function Raed_Format24bppRgb(ByVal timg As Image, ByVal ithvalue As Integer, ByVal ilx As Integer) As Integer(,)
+    Public Function Read_Format24bppRgb(ByVal timg As Image, ByVal ithvalue As Integer, ByVal ilx As Integer) As Integer(,)
         Try
             Dim bmp As New Bitmap(timg)
             Dim w As Integer = bmp.Width, h As Integer = bmp.Height
