@@ -414,11 +414,11 @@ Public Class Form2
     ''' Switching items raises CheckedChanged on both the button losing and the one gaining the
     ''' check. Setvarpos reads only the checked one, so both calls load the same item.
     ''' </summary>
-    Private Sub rdjcsj2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdjrsj2.CheckedChanged
+    Private Sub rdjrsj2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdjrsj2.CheckedChanged
         Call Setvarpos()
     End Sub
 
-    Private Sub rdcph2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdincph2.CheckedChanged
+    Private Sub rdincph2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdincph2.CheckedChanged
         Call Setvarpos()
     End Sub
 

@@ -6,7 +6,7 @@ Partial Public Class frmset
 
 	Dim lDeschwnd As Integer
 
-	Private Sub TextBox2_KeyPress1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tlhje.KeyPress
+	Private Sub tlhje_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tlhje.KeyPress
 		' Only digits, "." and backspace (Chr(8)) are let through.
 		If Char.IsDigit(e.KeyChar) Or e.KeyChar = "." Or e.KeyChar = Chr(8) Then
 			e.Handled = False

@@ -642,7 +642,7 @@ Partial Public Class frmset
         frmsfbz.ShowDialog(Me)
     End Sub
 
-    Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles thotkey.KeyPress
+    Private Sub thotkey_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles thotkey.KeyPress
         ' Char.IsLetter also accepts non-ASCII letters. The value is upper-cased only when saved.
         If Char.IsLetter(e.KeyChar) Or Char.IsDigit(e.KeyChar) Or e.KeyChar = ControlChars.Back Then
             e.Handled = False
