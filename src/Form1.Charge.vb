@@ -349,12 +349,11 @@ Partial Public Class Form1
     End Function
     Private Function GetLstText(ByVal hdl As Integer, ByVal idx As Integer) As String
         On Error Resume Next
-        Dim Length As Integer, Buffer As StringBuilder, TextReceived As Integer, slen As String
+        Dim Length As Integer, Buffer As StringBuilder, TextReceived As Integer
         Length = SendMessage(hdl, LB_GETTEXTLEN, idx, Nothing)  ' Получаем значение длины окна
         ' LB_GETTEXT does not take a buffer size, so a margin is added to the reported length.
         Length = Length + 10        'увеличиваем размер буфера.
         Buffer = New StringBuilder(Length)        ' Инициализируем буфер.
-        slen = Space(100)
         TextReceived = SendMessage(hdl, LB_GETTEXT, idx, Buffer)
         If TextReceived = 0 Then GetLstText = "NN" : Exit Function
         GetLstText = Buffer.ToString()        ' Преобразуем в String принятый текст.

@@ -619,8 +619,6 @@ Public Class Form2
         End If
         lDeschwnd = thwnd
         Dim sName As New System.Text.StringBuilder(255)
-        Dim [cStr] As String
-        [cStr] = "              "
         ' &HD is WM_GETTEXT, copying up to 255 characters of the window title into sName.
         SendMessage(thwnd, &HD, 255, sName)
         txtwndtxt.Text = sName.ToString
@@ -834,8 +832,6 @@ Public Class Form2
         End If
         lDeschwnd0 = thwnd
         Dim sName As New System.Text.StringBuilder(255)
-        Dim [cStr] As String
-        [cStr] = "              "
         SendMessage(thwnd, &HD, 255, sName)
         txtwndtxt0.Text = sName.ToString
     End Sub
@@ -861,7 +857,6 @@ Public Class Form2
         cIni.SetValue("GTWND", "NUMYMIN", wndrt.Top.ToString)
         inmainInx = wndrt.Left
         inmainIny = wndrt.Top
-        Dim syy As String = "0"
         MsgBox("保存完成！")
         MsgBox("获取窗口:" & lDeschwnd0.ToString)
     End Sub

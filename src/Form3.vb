@@ -245,7 +245,6 @@ no4:
                     GoTo no6
                 End If
                 Dim hjcolp(9) As Boolean
-                Dim hjflag As Boolean = False
                 For i = 1 To arrhwnd.Length - 1
                     If arrhwnd(i) = 0 Then
                         Exit For
@@ -269,7 +268,6 @@ no4:
                             cIni.SetValue("GTWND", "NUM" + j.ToString.Trim, i.ToString)
                             writeflxx("4WND=" + i.ToString + ",RECT=" + r2.Left.ToString + "," + r2.Top.ToString + "," + r2.Right.ToString + "," + r2.Bottom.ToString + ";    KJ=" + j.ToString + ",X=" + x1.ToString + ",Y=" + y1.ToString)
                             hjcolp(j) = True
-                            hjflag = True
                             If j > 2 Then
                                 Exit For
                             End If

@@ -11,9 +11,9 @@ Partial Module Module1
         Dim arrchr(,) As Integer, brk As Boolean, sw1 As Boolean, strtxt As String, chrwid As Integer, chrwidkk As Integer
         Dim n As Integer, startx As Integer, starty As Integer, endy As Integer, icount As Integer, nextx As Integer
         Dim lcn As Integer, r As Integer, kkk As Integer, etmv As System.TimeSpan, cc3 As Integer, cc4 As Integer
-        Dim fjarr(,) As Integer, etmv0 As TimeSpan, qzwzhlen As Integer, lastleft As Integer, hiz As Integer
+        Dim fjarr(,) As Integer, qzwzhlen As Integer, lastleft As Integer, hiz As Integer
         Dim noback As Boolean, irghmax As Integer, irghmin As Integer, hzwzwz As Integer, imid As Integer, kn As Integer
-        Dim iZip As Integer, k As Integer, k2 As Integer, tcrr0(,) As Integer, fenji As Tretdat, tgrght As Integer, tmpbol As Boolean
+        Dim iZip As Integer, k As Integer, k2 As Integer, tcrr0(,) As Integer, fenji As Tretdat
         Dim sGU13 As String, strn As String, wxtnum As String, wxtnum1 As String
         Dim strbn1 As String, strcurdate As String, stringArray0() As String, tttt As Object
         Dim sj As Date
@@ -234,7 +234,6 @@ Partial Module Module1
                             tcrr0 = fenjiechr(tmpchr, irghmax, irghmin, iMdlft, iMdrgh)
                             djxnum0 = 0 : hzwzwz = iMdlft
                             Do
-                                etmv0 = Now - sj
                                 ' hzwzwz is the left edge from the previous pass. After five
                                 ' passes that each moved it by exactly one column, the piece
                                 ' is dropped and the column scan goes on.
@@ -355,10 +354,8 @@ Partial Module Module1
                                     chrwid = iMdrgh - iMdlft
                                     Exit Do
                                 ElseIf chrstr = "" And ilx <= 1 And iMdrgh - iMdlft > 3 Then   '只向前切 不向后切
-                                    tgrght = iMdlft
                                     fenji = splittwo(tcrr0, ilx, irghmax, irghmin, icount, chrwid, txtcon, 1)
                                     chrstr = fenji.sgetstr
-                                    tmpbol = (chrstr = "" And iMdlft = tgrght + 1)
                                     If fenji.arrdat Is Nothing Then Exit Do  '数据切完 只能如此了
                                     If fenji.arrdat.Length < tcrr0.Length Then  '切的数据少代表 能切出数据
                                         strtxt = strtxt & chrstr : tcrr0 = fenji.arrdat : Continue Do

@@ -134,8 +134,6 @@ Partial Public Class frmset
 		End If
 		lDeschwnd = lp
 		pointlt = New System.Text.StringBuilder(255)
-		Dim pointltx As String
-		pointltx = "              "
 		' The buffer holds 255 characters, so longer titles are cut short.
 		SendMessage(lp, WM_GETTEXT, 255, pointlt)
 		txtwndtxt.Text = pointlt.ToString
@@ -143,7 +141,6 @@ Partial Public Class frmset
 
 
 	Private Sub cmdmwnd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdmwnd.Click
-		Dim bootresult As String
 		Dim tRect As RECT
 		Dim ss As String
 		cIni.SetValue("BASESET", "PROGTXT", Trim(txtwndtxt.Text))
@@ -165,7 +162,6 @@ Partial Public Class frmset
 			MsgBox("没有找到窗口")
 			Exit Sub
 		End If
-		bootresult = "0"
 		GetWindowRect(lDeschwnd, tRect)
 		cIni.SetValue("GTWND", "NUMXM", tRect.Left.ToString())
 		cIni.SetValue("GTWND", "NUMYM", tRect.Top.ToString())
