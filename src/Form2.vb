@@ -619,8 +619,8 @@ Public Class Form2
         End If
         lDeschwnd = thwnd
         Dim sName As New System.Text.StringBuilder(255)
-        ' &HD is WM_GETTEXT, copying up to 255 characters of the window title into sName.
-        SendMessage(thwnd, &HD, 255, sName)
+        ' Copies up to 255 characters of the window title into sName.
+        SendMessage(thwnd, WM_GETTEXT, 255, sName)
         txtwndtxt.Text = sName.ToString
     End Sub
 
@@ -832,7 +832,7 @@ Public Class Form2
         End If
         lDeschwnd0 = thwnd
         Dim sName As New System.Text.StringBuilder(255)
-        SendMessage(thwnd, &HD, 255, sName)
+        SendMessage(thwnd, WM_GETTEXT, 255, sName)
         txtwndtxt0.Text = sName.ToString
     End Sub
 
