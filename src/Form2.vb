@@ -1,6 +1,6 @@
 Public Class Form2
-    Const CoLoR_White = 0
-    Const CoLoR_Black = 1
+    Const COLOR_WHITE = 0
+    Const COLOR_BLACK = 1
     Dim lDeschwnd As Integer = 0
     Dim lDeschwnd0 As Integer = 0
     Dim Threshold_ As Byte = 200
