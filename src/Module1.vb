@@ -20,7 +20,7 @@ Partial Module Module1
         ' Every early exit returns "".
         sGetRecoChr = ""
         If timg Is Nothing Then Exit Function
-        ' The right or bottom still at 0 is treated as an empty line at 29.
+        ' The right or bottom still at 0 after Read_Format24bppRgb is treated as an empty line.
         iMdlft = 10000
         iMdtop = 10000
         iMdrgh = 0
@@ -113,8 +113,8 @@ Partial Module Module1
         End If
         chrwid = 0
         If ilx <= 1 Or ilx = 7 Then
-            ' startx lies past starty only after the merge at 76, and then the three runs are
-            ' read as 川.
+            ' startx lies past starty only after the three runs were merged (startx = endy), and
+            ' then they are read as 川.
             If startx > starty And starty > 0 Then
                 strtxt = "川"
             Else
@@ -180,12 +180,12 @@ Partial Module Module1
                             If Trim(strtxt) <> "" And k2 > iMdbot + 5 Then Exit For
                             nextx = i
                             ' After five plate characters, qzwzhlen is the gap between the
-                            ' last two characters. At 175, a new gap wider than four times
+                            ' last two characters. Below, a new gap wider than four times
                             ' that plus 3 ends the plate; for a gap of 2 that is over 11
                             ' columns.
                             If strtxt.Length >= 5 And (ilx = 0 Or ilx = 1) Then qzwzhlen = iMdlft - lastleft
                             lastleft = iMdrgh
-                            ' The checks at 173 and 177 treat a box still at these values as
+                            ' The checks after setchrdata treat a box still at these values as
                             ' no piece found.
                             iMdlft = 10000
                             iMdtop = 10000
