@@ -110,7 +110,7 @@ Public Class IniFile
         Dim lngRet As Long
         Dim strTemp As String
         Dim strValue As String
-        Dim intLenth As Integer
+        Dim intAsc As Integer
         Dim int1 As Integer
 
         ' The path is rebuilt on every call, so the file is always the one beside the startup
@@ -136,8 +136,8 @@ Public Class IniFile
         ' Trim does not remove Chr(0), so the value is cut at the first null. For a stored "ABC",
         ' the buffer is "ABC", a null, then spaces; this loop returns "ABC".
         For int1 = 1 To Len(strValue)
-            intLenth = Asc(Mid(strValue, int1, 1))
-            If intLenth = 0 Then
+            intAsc = Asc(Mid(strValue, int1, 1))
+            If intAsc = 0 Then
                 strValue = Left(strValue, int1 - 1)
                 Return strValue
             End If
