@@ -257,10 +257,10 @@ Partial Public Class frmset
         End If
 
         cIni.SetValue("BASESET", "PKEY", tcustid.Text)
-        Dim mval As Object
+        Dim mval As String
         mval = "0"
         If comxfcj.SelectedIndex = 1 Then mval = "1"
-        cIni.SetValue("BASESET", "PAYTYPE", CStr(mval))
+        cIni.SetValue("BASESET", "PAYTYPE", mval)
 
         ' This mirrors the load mapping in frmset_Load. Index 7 writes "-1", which loads back as
         ' index 7.
@@ -275,7 +275,7 @@ Partial Public Class frmset
         Else
             mval = "-1"
         End If
-        cIni.SetValue("BASESET", "METHOD", CStr(mval))
+        cIni.SetValue("BASESET", "METHOD", mval)
 
 
         cIni.SetValue("BASESET", "RMONEY", numje.Value.ToString)
@@ -284,7 +284,7 @@ Partial Public Class frmset
         If Not chktmq.Checked Then
             mval = "0"
         End If
-        cIni.SetValue("BASESET", "USEBAR", CStr(mval))
+        cIni.SetValue("BASESET", "USEBAR", mval)
 
         cIni.SetValue("BASESET", "MSECOND", nummills.Value.ToString)
         cIni.SetValue("BASESET", "SERVERIP", tpaysvr.Text)
@@ -304,11 +304,11 @@ Partial Public Class frmset
 
         mval = "0"
         If chkkey.Checked Then mval = "1"
-        cIni.SetValue("BASESET", "GETKEY", CStr(mval))
+        cIni.SetValue("BASESET", "GETKEY", mval)
 
         mval = "0"
         If chkenter.Checked Then mval = "1"
-        cIni.SetValue("BASESET", "BARENTER", CStr(mval))
+        cIni.SetValue("BASESET", "BARENTER", mval)
 
         cIni.SetValue("BASESET", "DOORNO", numno.Value.ToString)
 
@@ -335,7 +335,7 @@ Partial Public Class frmset
         Else
             mval = "0"
         End If
-        cIni.SetValue("BASESET", "USESCANHOTKEY", CStr(mval))
+        cIni.SetValue("BASESET", "USESCANHOTKEY", mval)
 
         If Trim(thotkey.Text.ToUpper) <> "" And Trim(thotkey.Text.ToUpper) = Trim(tdzqkey.Text.ToUpper) Then
             MsgBox("启动热键和电子券热键不能相同！")
@@ -376,13 +376,13 @@ Partial Public Class frmset
 
         mval = "0"
         If chkposwnd.Checked Then mval = "1"
-        cIni.SetValue("BASESET", "GETWNDMODE", CStr(mval))
+        cIni.SetValue("BASESET", "GETWNDMODE", mval)
 
         cIni.SetValue("BASESET", "TENID", tenid.Text)
 
         mval = "0"
         If chkctrl.Checked Then mval = "1"
-        cIni.SetValue("BASESET", "SCANCTRL", CStr(mval))
+        cIni.SetValue("BASESET", "SCANCTRL", mval)
 
         ' A check that fails inside saveqrfs stops saving here, before getsysini and the
         ' completion message.
