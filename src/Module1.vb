@@ -15,7 +15,7 @@ Partial Module Module1
         Dim noback As Boolean, irghmax As Integer, irghmin As Integer, hzwzwz As Integer, imid As Integer, kn As Integer
         Dim iZip As Integer, k As Integer, k2 As Integer, tcrr0(,) As Integer, fenji As Tretdat
         Dim sGU13 As String, strn As String, wxtnum As String, wxtnum1 As String
-        Dim strbn1 As String, strcurdate As String, stringArray0() As String, tttt As Object
+        Dim strbn1 As String, strcurdate As String, stringArray0() As String, strraw As String
         Dim sj As Date
         ' Every early exit returns "".
         sGetRecoChr = ""
@@ -441,17 +441,17 @@ Partial Module Module1
                     End If
                     strtxt = strbn1 & " " & strcurdate
                 ElseIf ilx <= 1 Then
-                    tttt = strtxt
+                    strraw = strtxt
                     strtxt = Replace(strtxt, ".", "")
                     strtxt = Replace(strtxt, "-", "")
                     strtxt = Replace(strtxt, ":", "")
                     strtxt = Replace(strtxt, "(", "C")
                     If strtxt Is Nothing Then strtxt = ""
-                    ' tttt holds the text before dots and dashes were removed. A raw ending of
+                    ' strraw holds the text before dots and dashes were removed. A raw ending of
                     ' "--" on a six-character plate adds 警; otherwise a W past the first place
                     ' is read back as VV.
                     If strtxt.Length = 6 Then
-                        If Right(tttt, 2) = "--" Then
+                        If Right(strraw, 2) = "--" Then
                             strtxt = strtxt & "警"
                         ElseIf strtxt.IndexOf("W") > 0 Then
                             strtxt = strtxt.Replace("W", "VV")
